@@ -1,15 +1,15 @@
 Imports NORLAREL.Framework
-Imports NORLAREL.Framework.Data
 Imports Xunit
 
 Public Class ContractsTests
 
     <Fact>
     Public Sub ProvidersKeepTheirStoredNumbers()
-        Assert.Equal(ProvidersEnum.Access, CType([Enum].Parse(GetType(ProvidersEnum), "Access"), ProvidersEnum))
-        Assert.Equal(ProvidersEnum.SqlServer, CType([Enum].Parse(GetType(ProvidersEnum), "SqlServer"), ProvidersEnum))
-        Assert.Equal(ProvidersEnum.dBase, CType([Enum].Parse(GetType(ProvidersEnum), "dBase"), ProvidersEnum))
-        Assert.Equal(New Integer() {0, 1, 2}, New Integer() {ProvidersEnum.Access, ProvidersEnum.SqlServer, ProvidersEnum.dBase})
+        Dim names = {"Access", "SqlServer", "dBase"}
+        For number = 0 To 2
+            Assert.Equal(names(number), CType(number, Data.ProvidersEnum).ToString())
+            Assert.Equal(number, CInt([Enum].Parse(GetType(Data.ProvidersEnum), names(number))))
+        Next
     End Sub
 
     <Fact>
